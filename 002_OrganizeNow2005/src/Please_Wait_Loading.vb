@@ -1,0 +1,44 @@
+Public Class Please_Wait_Loading
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Dim IClosed As Boolean = True
+    Private Sub Please_Wait_Loading_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        If IClosed Then End
+    End Sub
+    Dim Clicker As Integer = 0
+    Dim T As New Threading.Thread(AddressOf Wait)
+    Friend Sub Start()
+        T.Start()
+    End Sub
+    Friend Sub Close_Please()
+        T.Abort()
+        IClosed = False
+        Me.Close()
+    End Sub
+    Friend Sub Wait()
+        Do Until IClosed = False
+            Clicker = Clicker + 1
+            If Clicker > 7 Then Clicker = 1
+            Label1.Text = "Loading"
+            For X As Integer = 1 To Clicker
+                Label1.Text = Label1.Text & " ."
+            Next
+            Label1.Update()
+            Label1.Refresh()
+            Me.Update()
+            Me.Refresh()
+            Application.DoEvents()
+            Threading.Thread.Sleep(750)
+        Loop
+    End Sub
+
+End Class
