@@ -18,7 +18,7 @@ Partial Friend Class Directory_Browser
         InitializeComponent()
     End Sub
     Protected Friend Sub Refresh_Now()
-        TreeViewData = File_Manager.Jobs.Job.Nodes
+        TreeViewData = Current_File_Manager.File_Manager.Jobs.Job.Nodes
         If TreeViewData.Count > 0 Then
             Load_Tree()
         Else
@@ -26,11 +26,11 @@ Partial Friend Class Directory_Browser
         End If
     End Sub
     Protected Friend Sub Save_Tree()
-        File_Manager.Jobs.Job.Nodes = New Node_Collection(tv)
+        Current_File_Manager.File_Manager.Jobs.Job.Nodes = New Node_Collection(tv)
     End Sub
     Protected Friend Sub Load_Tree()
         tv.Nodes.Clear()
-        TreeViewData = File_Manager.Jobs.Job.Nodes
+        TreeViewData = Current_File_Manager.File_Manager.Jobs.Job.Nodes
         TreeViewData.PopulateTree(tv)
     End Sub
     Private Sub Initial_Load()

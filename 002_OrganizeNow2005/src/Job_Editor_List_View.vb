@@ -85,7 +85,7 @@ Public Class Job_Editor_List_View
     ''' Job and Editors are Nothing until Start runs, so call it before any other member.
     ''' </summary>
     Friend Sub Start()
-        Job = File_Manager.Jobs.Job
+        Job = Current_File_Manager.File_Manager.Jobs.Job
         Editors = Job.Editors
         db.Refresh_Now()
         Me.Refresh_Total()
@@ -163,8 +163,8 @@ Public Class Job_Editor_List_View
     End Sub
 
     Friend Sub NewOne()
-        File_Manager.Jobs.Job = New Job_Item
-        Editors = File_Manager.Jobs.Job.Editors
+        Current_File_Manager.File_Manager.Jobs.Job = New Job_Item
+        Editors = Current_File_Manager.File_Manager.Jobs.Job.Editors
         Me.Refresh_Total()
     End Sub
 
@@ -184,7 +184,7 @@ Public Class Job_Editor_List_View
         ' default name.
         If sValue = Name Then Exit Sub
 
-        For Each oJob As Job_Item In File_Manager.Jobs
+        For Each oJob As Job_Item In Current_File_Manager.File_Manager.Jobs
             If oJob.Name = sValue Then
                 MsgBox("Must be unique and can't be named 'NAME'", MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, "Error")
                 Exit Sub
@@ -193,8 +193,8 @@ Public Class Job_Editor_List_View
 
         ' The name must be set before the job is added, so the uniqueness loop sees it on later
         ' saves.
-        File_Manager.Jobs.Job.Name = sValue
-        File_Manager.Jobs.Add(File_Manager.Jobs.Job)
+        Current_File_Manager.File_Manager.Jobs.Job.Name = sValue
+        Current_File_Manager.File_Manager.Jobs.Add(Current_File_Manager.File_Manager.Jobs.Job)
 
         db.Save_Tree()
 

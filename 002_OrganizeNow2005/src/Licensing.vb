@@ -2,7 +2,6 @@ Imports System.Reflection.Assembly
 Imports System.IO
 Imports Microsoft.Win32.Registry
 Imports Microsoft.Win32.RegistryKey
-Imports Microsoft.Win32.RegistryHive
 Imports System.Security.Cryptography
 
 
@@ -38,7 +37,7 @@ Public Class Licensing
         Dim assembly_info As System.Reflection.Assembly
         assembly_info = GetExecutingAssembly()
         Dim lib_id As Guid
-        lib_id = System.Runtime.InteropServices.Marshal.GetTypeLibGuidForAssembly(assembly_info)
+        lib_id = New Guid(CType(assembly_info.GetCustomAttributes(GetType(System.Runtime.InteropServices.GuidAttribute), False)(0), System.Runtime.InteropServices.GuidAttribute).Value)
         GUID = lib_id.ToString().ToUpper()
         GUID = GUID.Replace("-", "")
         'It always returns the GUID of the Executing Assembly, without dashes.

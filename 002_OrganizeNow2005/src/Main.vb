@@ -10,6 +10,7 @@ Module Main
         Dim proc As System.Diagnostics.Process
         Dim hWnd As IntPtr
         Dim Base64_String As String, U As String, P As String
+        AddHandler Windows.Forms.Application.ThreadException, AddressOf Show_Thread_Exception
 
         proc = Win32Helper.GetRunningInstance(System.Diagnostics.Process.GetCurrentProcess.ProcessName)
 
@@ -51,6 +52,12 @@ Module Main
                 Licensing.Full_Control_Check()
             End If
         End If
+    End Sub
+
+    ' An error in an event handler is reported and the program goes on, as the dialog that
+    ' Windows shows for it lets the user do; without a handler, Mono ends every message loop.
+    Private Sub Show_Thread_Exception(ByVal sender As Object, ByVal e As System.Threading.ThreadExceptionEventArgs)
+        MsgBox(e.Exception.Message, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub Login(ByRef U As String, ByRef P As String)

@@ -28,7 +28,7 @@ Class Organize_Now_Engine
           .FilePathName_Old = File
           ' For example, "C:\Docs\report.pdf" gives FileName "report.pdf", extension "pdf" and
           ' NewFolder "C:\Docs\PDF\". A name without a dot uses the whole name as its extension.
-          .FileName = File.Remove(0, InStrRev(File, "\"))
+          .FileName = Path.GetFileName(File)
           .FileExtension = .FileName.Remove(0, InStrRev(.FileName, "."))
           ' Uppercased so that "a.txt" and "b.TXT" land in one TXT folder.
           .NewFolder = Base_Folder.TrimEnd("\") & "\" & .FileExtension.ToUpper & "\"

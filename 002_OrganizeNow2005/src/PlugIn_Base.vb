@@ -3,7 +3,7 @@ Public Class PlugIn_Base
     Private File_Name As String
     Public Full_Name_Space_And_Class As String
     Public Sub New(ByVal File_Name As String)
-        Me.File_Name = File_Name
+        Me.File_Name = IO.Path.GetFullPath(File_Name)
     End Sub
     Public Sub Execute_Sub(ByVal Sub_Name As String, ByVal Arguments As ArrayList)
         Dim T As System.Type = System.Reflection.Assembly.LoadFile(File_Name).GetType(Full_Name_Space_And_Class)

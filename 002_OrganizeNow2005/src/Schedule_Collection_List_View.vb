@@ -16,7 +16,7 @@ Public Class Schedule_Collection_List_View
     ''' refresh exit early.
     ''' </summary>
     Friend Sub Start()
-        Schedules = File_Manager.Schedules
+        Schedules = Current_File_Manager.File_Manager.Schedules
         Refresh_Total()
     End Sub
     Friend Sub Refresh_Total()
@@ -42,7 +42,7 @@ Public Class Schedule_Collection_List_View
         For Each Schedule As Schedule_Item In Schedules
             I = 0
             For Each SchTask As Job_Item In Schedule.Jobs
-                For Each Task As Job_Item In File_Manager.Jobs
+                For Each Task As Job_Item In Current_File_Manager.File_Manager.Jobs
                     If Task.Name = SchTask.Name Then
                         Schedule_Found = True
                         GoTo Got_One

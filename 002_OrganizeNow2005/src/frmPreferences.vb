@@ -16,10 +16,10 @@ Public Class frmPreferences
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         ' Seeding the dialog with the saved folder means a cancelled dialog leaves SelectedPath,
         ' and so the preference, unchanged.
-        fbd.SelectedPath = File_Manager.Preferences.Log_File_Zip_Folder
+        fbd.SelectedPath = Current_File_Manager.File_Manager.Preferences.Log_File_Zip_Folder
         fbd.ShowDialog()
-        File_Manager.Preferences.Log_File_Zip_Folder = fbd.SelectedPath
-        tbZipFolder.Text = File_Manager.Preferences.Log_File_Zip_Folder
+        Current_File_Manager.File_Manager.Preferences.Log_File_Zip_Folder = fbd.SelectedPath
+        tbZipFolder.Text = Current_File_Manager.File_Manager.Preferences.Log_File_Zip_Folder
     End Sub
 
     ''' <summary>
@@ -29,18 +29,18 @@ Public Class frmPreferences
     Private Sub frmPreferences_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         'save the user's preferences
         If rbAlwaysOverwrite.Checked = True Then _
-            File_Manager.Preferences.Overwrite = Preferences.Overwrite_Options.AlwaysOverwrite
+            Current_File_Manager.File_Manager.Preferences.Overwrite = Preferences.Overwrite_Options.AlwaysOverwrite
         If rbNeverOverwrite.Checked = True Then _
-            File_Manager.Preferences.Overwrite = Preferences.Overwrite_Options.Never
+            Current_File_Manager.File_Manager.Preferences.Overwrite = Preferences.Overwrite_Options.Never
         If rbOnlyIfNew.Checked = True Then _
-            File_Manager.Preferences.Overwrite = Preferences.Overwrite_Options.OnlyIfNewer
+            Current_File_Manager.File_Manager.Preferences.Overwrite = Preferences.Overwrite_Options.OnlyIfNewer
 
         Master_File_Save()
     End Sub
 
     Private Sub frmPreferences_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'show preferences to user
-        Select Case File_Manager.Preferences.Overwrite
+        Select Case Current_File_Manager.File_Manager.Preferences.Overwrite
             ' An unmatched value leaves the designer default rbNeverOverwrite checked, so Never is
             ' saved on close.
             Case Preferences.Overwrite_Options.AlwaysOverwrite
@@ -50,7 +50,7 @@ Public Class frmPreferences
             Case Preferences.Overwrite_Options.OnlyIfNewer
                 rbOnlyIfNew.Checked = True
         End Select
-        tbZipFolder.Text = File_Manager.Preferences.Log_File_Zip_Folder
+        tbZipFolder.Text = Current_File_Manager.File_Manager.Preferences.Log_File_Zip_Folder
     End Sub
 
 End Class

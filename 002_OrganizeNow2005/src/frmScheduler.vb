@@ -15,7 +15,7 @@ Public Class frmScheduler
         InitializeComponent()
     End Sub
 
-    Private Schedule As Schedule_Item = File_Manager.Schedules.Schedule
+    Private Schedule As Schedule_Item = Current_File_Manager.File_Manager.Schedules.Schedule
 
 #End Region
 
@@ -28,7 +28,7 @@ Public Class frmScheduler
         lvJobs.BeginUpdate()
         lvJobs.Items.Clear()
         Dim Job As Job_Item
-        For Each Job In File_Manager.Jobs
+        For Each Job In Current_File_Manager.File_Manager.Jobs
             With Job
                 If Job.Scheduled = "Not Scheduled" Then
                     Dim Item As ListViewItem = lvJobs.Items.Add(.Index.ToString)
@@ -88,7 +88,7 @@ Public Class frmScheduler
             tbName.Enabled = False
         Else
             ' With 3 schedules the default becomes "Schedule 4".
-            Schedule.Name = "Schedule " & (File_Manager.Schedules.Count + 1).ToString
+            Schedule.Name = "Schedule " & (Current_File_Manager.File_Manager.Schedules.Count + 1).ToString
             tbName.Enabled = True
         End If
 
@@ -137,7 +137,7 @@ Public Class frmScheduler
     Private Sub miJS_Remove_Job_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miJS_Remove_Job.Click
         If lvJobsSelected.SelectedItems.Count = 0 Then Exit Sub
 
-        For Each Job As Job_Item In File_Manager.Jobs
+        For Each Job As Job_Item In Current_File_Manager.File_Manager.Jobs
             ' Jobs are matched by name, and only the first match is restored.
             If Job.Name = lvJobsSelected.SelectedItems(0).Text Then
                 Dim Item As ListViewItem

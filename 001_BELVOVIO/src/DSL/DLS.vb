@@ -18,7 +18,12 @@ Namespace DSL
         
         Public Sub New()
             MyBase.New
-            Me.Url = "http://www.talleza.us/_Services/DLS.asmx"
+            Dim urlSetting As String = System.Configuration.ConfigurationManager.AppSettings("BELVOVIO.DSL.DLS")
+            If (Not (urlSetting) Is Nothing) Then
+                Me.Url = urlSetting
+            Else
+                Me.Url = "http://www.talleza.us/_Services/DLS.asmx"
+            End If
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/TalleZa5/DLS/Days_Remaining", RequestNamespace:="http://tempuri.org/TalleZa5/DLS", ResponseNamespace:="http://tempuri.org/TalleZa5/DLS", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
