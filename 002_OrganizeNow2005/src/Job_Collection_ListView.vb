@@ -71,7 +71,7 @@ Public Class Job_Collection_ListView
 
         'Now remove the empty jobs from the job collection
         For Each Job As Job_Item In DeleteJobs
-            Jobs.Remove(Job.Index)
+            Jobs.empArray.Remove(Job)
         Next
     End Sub
 

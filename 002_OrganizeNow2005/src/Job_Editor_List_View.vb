@@ -124,7 +124,7 @@ Public Class Job_Editor_List_View
         ' Removal is a second pass so Editors is not changed while the first loop is enumerating
         ' it.
         For Each oJobEditor As Job_Editor In Jobs_To_Remove
-            Editors.Remove(oJobEditor.Index)
+            Editors.empArray.Remove(oJobEditor)
         Next
     End Sub
 

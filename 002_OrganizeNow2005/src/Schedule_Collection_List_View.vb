@@ -42,6 +42,7 @@ Public Class Schedule_Collection_List_View
         For Each Schedule As Schedule_Item In Schedules
             I = 0
             For Each SchTask As Job_Item In Schedule.Jobs
+                Schedule_Found = False
                 For Each Task As Job_Item In Current_File_Manager.File_Manager.Jobs
                     If Task.Name = SchTask.Name Then
                         Schedule_Found = True
@@ -58,7 +59,7 @@ Got_One:
                 End If
             Next
             For Each Task As Job_Item In JobsForRemove
-                Schedule.Jobs.Remove(Task.Index)
+                Schedule.Jobs.empArray.Remove(Task)
             Next
             If Schedule.Jobs.Count = 0 Then
                 SchedulesForRemove.Add(Schedule)
@@ -70,7 +71,7 @@ Got_One:
             End If
         Next
         For Each Schedule As Schedule_Item In SchedulesForRemove
-            Schedules.Remove(Schedule.Index)
+            Schedules.empArray.Remove(Schedule)
         Next
     End Sub
     Friend Sub Refresh_View()

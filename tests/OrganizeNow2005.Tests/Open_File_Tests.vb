@@ -1,0 +1,71 @@
+Imports System.IO.Compression
+
+Public Class Open_File_Tests
+
+    <Fact()> _
+    Public Sub A_Saved_File_Loads_Back_Equal()
+        Start_Behind_The_Check()
+        Dim Folder As String = New_Folder("a.txt")
+        Dim Job As Job_Item = New_Job("Pictures", Folder)
+        Dim Tree As New TreeView
+        Tree.Nodes.Add(Folder).Nodes.Add("Dummy")
+        Job.Nodes = New Node_Collection(Tree)
+        Dim Schedule As New Schedule_Item
+        Schedule.Name = "Nightly"
+        Schedule.Check_Every = Schedule_Item.CheckEveryEnum.Day
+        Schedule.Jobs.Add(Job)
+        Current_File_Manager.File_Manager.Schedules.Add(Schedule)
+        Current_File_Manager.File_Manager.Preferences.Overwrite = Preferences.Overwrite_Options.AlwaysOverwrite
+        Open_File_Named(Path.Combine(New_Folder(), "jobs.ogn"))
+
+        Current_File_Manager.Master_File_Save()
+        Current_File_Manager.File_Manager = New File_Manager
+        Current_File_Manager.Master_File_Load()
+
+        With Current_File_Manager.File_Manager
+            Assert.Equal("Pictures", .Jobs(0).Name)
+            Assert.Equal(Folder, .Jobs(0).Editors(0).Full_Folder_Path)
+            Assert.Equal(Folder, .Jobs(0).Nodes(0).Text)
+            Assert.Equal("Dummy", .Jobs(0).Nodes(0).Nodes(0).Text)
+            Assert.Equal("Nightly", .Schedules(0).Name)
+            Assert.Equal(Schedule_Item.CheckEveryEnum.Day, .Schedules(0).Check_Every)
+            Assert.Equal("Pictures", .Schedules(0).Jobs(0).Name)
+            Assert.Equal(Preferences.Overwrite_Options.AlwaysOverwrite, .Preferences.Overwrite)
+            Assert.NotNull(.Jobs.Job)
+        End With
+    End Sub
+
+    <Fact()> _
+    Public Sub A_Stored_File_Name_That_Is_Missing_Opens_An_Empty_File()
+        Start_Behind_The_Check()
+        New_Job("Left over", New_Folder())
+        Open_File_Named(Path.Combine(New_Folder(), "missing.ogn"))
+
+        Current_File_Manager.Master_File_Load()
+
+        Assert.Equal(0, Current_File_Manager.File_Manager.Jobs.Count)
+    End Sub
+
+    <Fact()> _
+    Public Sub The_Activity_Log_Writes_Clears_And_Compresses()
+        Start_Behind_The_Check()
+        Dim Log_File As String = Path.Combine(Application.StartupPath, "OrganizeNow.log")
+
+        Global_Routines.Log.WriteLine("Seen by a test")
+        Assert.Contains("Seen by a test", File.ReadAllText(Log_File))
+        Assert.Contains("Seen by a test", Log_Box.Text)
+
+        Global_Routines.Log.Clear()
+        Assert.Equal(1, File.ReadAllLines(Log_File).Length)
+        Assert.EndsWith("New Log File Started" & vbNewLine, Log_Box.Text)
+        Assert.DoesNotContain("Seen by a test", Log_Box.Text)
+
+        Dim Zip_Folder As String = Path.Combine(New_Folder(), "Zip")
+        Current_File_Manager.File_Manager.Preferences.Log_File_Zip_Folder = Zip_Folder
+        Global_Routines.Log.Compress()
+        Using Archive As New ZipArchive(File.OpenRead(Directory.GetFiles(Zip_Folder)(0)))
+            Assert.Equal("OrganizeNow.log", Archive.Entries(0).Name)
+        End Using
+    End Sub
+
+End Class
