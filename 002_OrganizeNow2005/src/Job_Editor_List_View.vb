@@ -164,8 +164,7 @@ Public Class Job_Editor_List_View
 
     Friend Sub NewOne()
         Current_File_Manager.File_Manager.Jobs.Job = New Job_Item
-        Editors = Current_File_Manager.File_Manager.Jobs.Job.Editors
-        Me.Refresh_Total()
+        Start()
     End Sub
 
     Friend Sub Add_Folder(ByVal Folder_Full_Path As String)

@@ -10,6 +10,8 @@ Module Behind_The_Check
         Organize_Now_2005.Main.OkToRun = True
         Current_File_Manager.File_Manager = New File_Manager
         Log_Box = New TextBox
+        ' Log_Writer loads the log left by earlier tests and runs; each test starts a fresh one.
+        File.Delete(Path.Combine(Application.StartupPath, "OrganizeNow.log"))
         Global_Routines.Log = New Log_Writer(Log_Box)
     End Sub
 

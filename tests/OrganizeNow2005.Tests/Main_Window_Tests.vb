@@ -34,7 +34,18 @@ Public Class Main_Window_Tests
         Start_Behind_The_Check()
         Dim Editor As New Job_Editor_List_View
         Dim Folder As String = New_Folder("a.txt")
+        Dim Saved_Node As New TreeNode(Folder)
+        Saved_Node.Tag = Folder
+        Saved_Node.Checked = True
+        Current_File_Manager.File_Manager.Jobs.Job = New_Job("Docs", Folder)
+        Current_File_Manager.File_Manager.Jobs.Job.Nodes.Add(New Node_Item(Saved_Node))
+        Editor.Start()
+        Assert.Equal(Folder, Editor.db.tv.Nodes(0).Tag)
+
         Editor.NewOne()
+        For Each Node As TreeNode In Editor.db.tv.Nodes
+            Assert.NotEqual(Folder, Node.Tag)
+        Next
 
         Editor.Add_Folder(Folder)
         Editor.Add_Folder(Path.Combine(Folder, "gone"))
