@@ -1,7 +1,7 @@
 Imports Microsoft.Win32
 
 ''' <summary>
-''' Holds the open file. Its name is the FN value under SOFTWARE\Sample Vendor\GUID, which
+''' Holds the open file. Its name is the user's FN value under SOFTWARE\Sample Vendor\GUID, which
 ''' frmOrganizer writes before it loads or saves; with none stored, OrganizeNow.ogn beside the
 ''' program.
 ''' </summary>
@@ -23,7 +23,7 @@ Module Current_File_Manager
   End Sub
 
   Private Function Master_File_Name() As String
-    Dim Key As RegistryKey = Registry.LocalMachine.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
+    Dim Key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
     Master_File_Name = Key.GetValue("FN", Application.StartupPath & "\OrganizeNow.ogn")
     Key.Close()
   End Function

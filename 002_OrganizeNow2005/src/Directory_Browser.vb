@@ -117,10 +117,13 @@ Partial Friend Class Directory_Browser
         Initial_Load()
     End Sub
     Private Sub miAddFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miAddFolder.Click
+        ' A right-click on empty space leaves no node selected, and so nothing to add.
+        If tv.SelectedNode Is Nothing Then Exit Sub
         Check()
         RaiseEvent Add_Folder(SelectedNode)
     End Sub
     Private Sub miRemoveFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miRemoveFolder.Click
+        If tv.SelectedNode Is Nothing Then Exit Sub
         UnCheck()
         RaiseEvent Remove_Folder(SelectedNode)
     End Sub

@@ -8,12 +8,13 @@ Public Class InternetDialer
     Private Const INTERNET_AUTODIAL_FORCE_ONLINE As Integer = 1
     Private Const INTERNET_AUTODIAL_FORCE_UNATTENDED As Integer = 2
 
+    ' DWORD and BOOL are 32 bits, an Integer in Visual Basic .NET, where Long is 64.
     Public Declare Function InternetAutodial Lib "wininet.dll" ( _
-       ByVal dwFlags As Long, _
-       ByVal dwReserved As Long) As Long
+       ByVal dwFlags As Integer, _
+       ByVal dwReserved As Integer) As Integer
 
     Private Declare Function InternetAutodialHangup Lib "wininet.dll" ( _
-       ByVal dwReserved As Long) As Long
+       ByVal dwReserved As Integer) As Integer
 
 
     'End the internet connection

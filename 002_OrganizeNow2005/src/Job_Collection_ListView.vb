@@ -117,6 +117,8 @@ Public Class Job_Collection_ListView
         End If
 
         For Each item As ListViewItem In ItemsSelected
+            ' Rows stand in the order of Jobs, so a row's position is its job's.
+            Jobs.Remove(item.Index)
             lv.Items.Remove(item)
         Next
 

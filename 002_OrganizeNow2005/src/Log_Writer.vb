@@ -41,7 +41,7 @@ Class Log_Writer
   End Sub
 
   Friend Sub Clear()
-    Kill(Application.StartupPath & "\OrganizeNow.log")
+    If File.Exists(Application.StartupPath & "\OrganizeNow.log") Then Kill(Application.StartupPath & "\OrganizeNow.log")
 
     tb.Text = ""
     ' Written after the text box is emptied, so this becomes the first line of both the new file

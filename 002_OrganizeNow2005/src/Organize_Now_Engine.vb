@@ -71,7 +71,7 @@ Class Organize_Now_Engine
               File.Delete(.FilePathName_New)
               Rename(.FilePathName_Old, .FilePathName_New)
             Else
-              Log.WriteLine("Conflict: File: " & .FilePathName_Old & " Modified: " & .LastModified & "Is Older Than: " & .FilePathName_New & " Modified: " & .LastModified)
+              Log.WriteLine("Conflict: File: " & .FilePathName_Old & " Modified: " & .LastModified & "Is Older Than: " & .FilePathName_New & " Modified: " & File.GetLastWriteTime(.FilePathName_New))
             End If
           ElseIf Overwrite = Overwrite_Options.AlwaysOverwrite Then
             File.Delete(.FilePathName_New)

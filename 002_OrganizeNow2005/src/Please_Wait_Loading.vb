@@ -28,17 +28,21 @@ Public Class Please_Wait_Loading
         Do Until IClosed = False
             Clicker = Clicker + 1
             If Clicker > 7 Then Clicker = 1
-            Label1.Text = "Loading"
-            For X As Integer = 1 To Clicker
-                Label1.Text = Label1.Text & " ."
-            Next
-            Label1.Update()
-            Label1.Refresh()
-            Me.Update()
-            Me.Refresh()
+            ' The label belongs to the form's thread, so it is changed there.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Show_Clicker))
             Application.DoEvents()
             Threading.Thread.Sleep(750)
         Loop
+    End Sub
+    Private Sub Show_Clicker()
+        Label1.Text = "Loading"
+        For X As Integer = 1 To Clicker
+            Label1.Text = Label1.Text & " ."
+        Next
+        Label1.Update()
+        Label1.Refresh()
+        Me.Update()
+        Me.Refresh()
     End Sub
 
 End Class

@@ -61,6 +61,7 @@ Got_One:
             For Each Task As Job_Item In JobsForRemove
                 Schedule.Jobs.empArray.Remove(Task)
             Next
+            JobsForRemove.Clear()
             If Schedule.Jobs.Count = 0 Then
                 SchedulesForRemove.Add(Schedule)
             Else

@@ -140,6 +140,8 @@ Public Class Job_Collection : Inherits Serializable_Collection_Base
 
   Public Function Replace(ByVal index As Int32, ByVal Job_Item As Job_Item)
     On Error Resume Next
+    ' Update finds the job's row by Index, so the new job takes the position it goes into.
+    Job_Item.Index = index
     Me.empArray.RemoveAt(index)
     Me.empArray.Insert(index, Job_Item)
     Return Nothing

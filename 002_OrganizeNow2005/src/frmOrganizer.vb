@@ -252,16 +252,15 @@ Public Class frmOrganizer
     End Sub
 
     Private Sub miFile_Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miFile_Open.Click
-        ofd.ShowDialog()
+        ' A cancelled dialog keeps the name it was last given, so it must not load that file again.
+        If ofd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
-        ' The dialog result is not checked, so an empty file name is the only thing that stops the
-        ' load.
         If ofd.FileName = "" Then Exit Sub
 
         Dim Key As RegistryKey
-        ' The chosen path is written to the FN value before the file is loaded. Creating a key
-        ' under LocalMachine needs write access to that hive.
-        Key = Registry.LocalMachine.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
+        ' The chosen path is written to the FN value before the file is loaded. It is kept per
+        ' user, where no administrator rights are needed to write it.
+        Key = Registry.CurrentUser.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
         Key.SetValue("FN", ofd.FileName)
         Key.Close()
 
@@ -269,6 +268,7 @@ Public Class frmOrganizer
 
         Job_Collection_ListView1.Start()
         Schedule_Collection_List_View1.Start()
+        Job_Editor_List_View1.Start()
     End Sub
 
     Private Sub miFile_New_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miFile_New.Click
@@ -276,15 +276,20 @@ Public Class frmOrganizer
     End Sub
 
     ''' <summary>
-    ''' If the save dialog is cancelled, SaveAs returns without saving, but the new empty
-    ''' File_Manager stays in place and the lists still refresh from it.
+    ''' If the save dialog is cancelled, SaveAs returns without saving and the file that was open
+    ''' stays open, so the new empty File_Manager is never saved over it.
     ''' </summary>
     Private Sub NewOne()
+        Dim Earlier As File_Manager = Current_File_Manager.File_Manager
         Current_File_Manager.File_Manager = New File_Manager
 
-        SaveAs()
+        If Not SaveAs() Then
+            Current_File_Manager.File_Manager = Earlier
+            Exit Sub
+        End If
         Job_Collection_ListView1.Start()
         Schedule_Collection_List_View1.Start()
+        Job_Editor_List_View1.Start()
 
         Dim frm As New frmPreferences
         frm.ShowDialog()
@@ -293,20 +298,21 @@ Public Class frmOrganizer
 
     End Sub
 
-    Private Sub SaveAs()
+    Private Function SaveAs() As Boolean
         'Show the dialogue
-        'unwanted action if no file name was given
-        sfd.ShowDialog()
-        ' An empty name means nothing was chosen, so neither the registry nor the file is touched.
-        If sfd.FileName = "" Then Exit Sub
+        ' A cancelled dialog keeps the name it was last given, and an empty name means nothing was
+        ' chosen: either way neither the registry nor the file is touched.
+        If sfd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Function
+        If sfd.FileName = "" Then Exit Function
 
         Dim Key As RegistryKey
-        Key = Registry.LocalMachine.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
+        Key = Registry.CurrentUser.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
         Key.SetValue("FN", sfd.FileName)
         Key.Close()
 
         Current_File_Manager.Master_File_Save()
-    End Sub
+        Return True
+    End Function
 
 
     Private Sub miFile_Print_Log_File_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miFile_Print_Log_File.Click
@@ -416,12 +422,12 @@ Public Class frmOrganizer
                 NewOne()
 
             Case 1  'File Load
-                ofd.ShowDialog()
+                If ofd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
 
                 If ofd.FileName = "" Then Exit Sub
 
                 Dim Key As RegistryKey
-                Key = Registry.LocalMachine.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
+                Key = Registry.CurrentUser.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
                 Key.SetValue("FN", ofd.FileName)
                 Key.Close()
 
@@ -429,6 +435,7 @@ Public Class frmOrganizer
 
                 Job_Collection_ListView1.Start()
                 Schedule_Collection_List_View1.Start()
+                Job_Editor_List_View1.Start()
 
             Case 2  'File Save
                 Current_File_Manager.Master_File_Save()
@@ -469,7 +476,7 @@ Public Class frmOrganizer
 
     Private Sub Job_Collection_ListView1_RunThisJobNow_Clicked(ByVal Job As Job_Item) Handles Job_Collection_ListView1.RunThisJobNow_Clicked
         Tab_Focus(tc, tpLog)
-        Organizer_Module.Organizer_Run_All_Organize_Editors_Now()
+        Organizer_Module.Organize_Job(Job)
     End Sub
 
     Private Sub Job_Editor_List_View1_Run_All_Editors() Handles Job_Editor_List_View1.Run_All_Editors

@@ -120,15 +120,16 @@ Public Class frmScheduler
         Dim al As New ArrayList
         For Each ls As ListViewItem In lvJobs.SelectedItems
             For Each item As ListViewItem In lvJobsSelected.Items
-                ' A name already in the selected list ends the whole handler, including the
-                ' removal loop below.
-                If item.Text = ls.SubItems(1).Text Then Exit Sub
+                ' A name already in the selected list stops the adding; the jobs added before it
+                ' still leave the list below.
+                If item.Text = ls.SubItems(1).Text Then GoTo Remove_Added
             Next
             lvJobsSelected.Items.Add(ls.SubItems(1).Text)
             al.Add(ls)
         Next
         ' Rows are removed only after the loop, because removing them from lvJobs while For Each
         ' walks SelectedItems would change that collection mid-enumeration.
+Remove_Added:
         For Each item As ListViewItem In al
             lvJobs.Items.Remove(item)
         Next

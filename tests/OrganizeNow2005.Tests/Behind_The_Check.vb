@@ -43,8 +43,19 @@ Module Behind_The_Check
         Return CType(Names.ToArray(GetType(String)), String())
     End Function
 
+    ''' <summary>
+    ''' Stops the main window's scheduler, which may be waiting on the window's thread.
+    ''' </summary>
+    Friend Sub Close_Main_Window(ByVal Window As frmOrganizer)
+        Dim Scheduler As SchedulerThread = GetType(frmOrganizer).GetField("ST", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window)
+        Scheduler.Quit()
+        Do While Scheduler.Worker.IsAlive
+            Application.DoEvents()
+        Loop
+    End Sub
+
     Friend Sub Open_File_Named(ByVal File_Name As String)
-        Dim Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
+        Dim Key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Sample Vendor\" & Licensing.GUID)
         Key.SetValue("FN", File_Name)
         Key.Close()
     End Sub

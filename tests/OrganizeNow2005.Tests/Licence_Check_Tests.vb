@@ -17,6 +17,24 @@ Public Class Licence_Check_Tests
     End Sub
 
     <Fact()> _
+    Public Sub The_Loading_Window_Counts_Its_Dots_On_Its_Own_Thread()
+        Control.CheckForIllegalCrossThreadCalls = True
+        Dim Loading As New Please_Wait_Loading
+        Loading.Show()
+        Loading.Start()
+        Try
+            Dim Until_Then As Date = Now.AddSeconds(2)
+            Do While Now < Until_Then
+                Application.DoEvents()
+            Loop
+            Assert.StartsWith("Loading .", Loading.Label1.Text)
+        Finally
+            Control.CheckForIllegalCrossThreadCalls = False
+            Loading.Close_Please()
+        End Try
+    End Sub
+
+    <Fact()> _
     Public Sub A_Stored_Licence_That_Is_Not_This_Programs_Is_Not_Valid()
         Dim Buffer As New MemoryStream
         Dim Writer As New StreamWriter(Buffer)

@@ -7,7 +7,6 @@ Public Class Main_Window_Tests
         Start_Behind_The_Check()
         Dim Window As New frmOrganizer
         Window.Show()
-        Dim Scheduler As SchedulerThread = GetType(frmOrganizer).GetField("ST", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Window)
         Try
             Assert.Equal(4, Window.tc.TabPages.Count)
             Assert.True(Window.TrayIcon.Visible)
@@ -22,10 +21,7 @@ Public Class Main_Window_Tests
             Assert.False(Window.Visible)
             Assert.False(Window.IsDisposed)
         Finally
-            Scheduler.Quit()
-            Do While Scheduler.Worker.IsAlive
-                Application.DoEvents()
-            Loop
+            Close_Main_Window(Window)
         End Try
     End Sub
 
@@ -46,6 +42,8 @@ Public Class Main_Window_Tests
         For Each Node As TreeNode In Editor.db.tv.Nodes
             Assert.NotEqual(Folder, Node.Tag)
         Next
+        GetType(Job_Editor_List_View).GetMethod("lv_MouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Editor, New Object() {Nothing, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)})
+        Assert.True(Editor.cmJEmi_Save_As.Visible)
 
         Editor.Add_Folder(Folder)
         Editor.Add_Folder(Path.Combine(Folder, "gone"))
@@ -54,6 +52,11 @@ Public Class Main_Window_Tests
         Assert.Equal(1, Editors.Count)
         Assert.Equal(Folder, Editors(0).Full_Folder_Path)
         Assert.Equal(Folder, Editor.lv.Items(0).SubItems(5).Text)
+
+        Editor.db.tv.SelectedNode = Nothing
+        Editor.db.miAddFolder.PerformClick()
+        Editor.db.miRemoveFolder.PerformClick()
+        Assert.Equal(1, Editors.Count)
     End Sub
 
     <Fact()> _
@@ -71,6 +74,22 @@ Public Class Main_Window_Tests
 
         Assert.Equal(1, Current_File_Manager.File_Manager.Jobs.Count)
         Assert.Equal("Music", List.lv.Items(0).SubItems(1).Text)
+
+        New_Job("Video", New_Folder())
+        New_Job("Books", New_Folder())
+        List.Start()
+        Dim Replacement As New Job_Item
+        Replacement.List_View = List.lv
+        Current_File_Manager.File_Manager.Jobs.Replace(2, Replacement)
+        Replacement.Update()
+        Assert.Equal(New String() {"1", "1", "0"}, New String() {List.lv.Items(0).SubItems(2).Text, List.lv.Items(1).SubItems(2).Text, List.lv.Items(2).SubItems(2).Text})
+
+        List.CreateControl()
+        List.lv.Items(0).Selected = True
+        List.ItemsSelected = List.lv.SelectedItems
+        List.RemoveSelected()
+        Assert.Equal(1, Current_File_Manager.File_Manager.Jobs.Count)
+        Assert.Equal("Video", Current_File_Manager.File_Manager.Jobs(0).Name)
     End Sub
 
     <Fact()> _

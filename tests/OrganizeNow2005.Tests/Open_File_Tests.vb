@@ -1,4 +1,5 @@
 Imports System.IO.Compression
+Imports System.Reflection
 
 Public Class Open_File_Tests
 
@@ -33,6 +34,56 @@ Public Class Open_File_Tests
             Assert.Equal(Preferences.Overwrite_Options.AlwaysOverwrite, .Preferences.Overwrite)
             Assert.NotNull(.Jobs.Job)
         End With
+    End Sub
+
+    Private Answer As System.Windows.Forms.DialogResult
+
+    ''' <summary>
+    ''' Answers each dialog that the main window opens, as a user would.
+    ''' </summary>
+    Private Sub Answer_Dialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each Dialog As Form In Application.OpenForms
+            If Dialog.Modal Then
+                If Answer = System.Windows.Forms.DialogResult.OK Then Dialog.AcceptButton.PerformClick() Else Dialog.DialogResult = Answer
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    <Fact()> _
+    Public Sub A_Cancelled_Open_Or_New_Keeps_The_File_And_An_Open_Reloads_The_Editor()
+        Start_Behind_The_Check()
+        Dim File_Name As String = Path.Combine(New_Folder(), "jobs.ogn")
+        Open_File_Named(File_Name)
+        New_Job("Docs", New_Folder())
+        Current_File_Manager.Master_File_Save()
+        Dim Window As New frmOrganizer
+        Window.Show()
+        Window.ofd.FileName = File_Name
+        Window.sfd.FileName = File_Name
+        New_Job("Music", New_Folder())
+        Dim Answerer As New Timer
+        Answerer.Interval = 100
+        AddHandler Answerer.Tick, AddressOf Answer_Dialogs
+        Answerer.Start()
+        Try
+            Answer = System.Windows.Forms.DialogResult.Cancel
+            Window.miFile_Open.PerformClick()
+            GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Window.tbr, New Object() {New ToolBarButtonClickEventArgs(Window.tbbFile_Load)})
+            Window.miFile_New.PerformClick()
+            Assert.Equal(2, Current_File_Manager.File_Manager.Jobs.Count)
+            Assert.Contains("<Name>Docs</Name>", File.ReadAllText(File_Name))
+
+            Window.tc.SelectedTab = Window.tpJob_Editor
+            Window.Job_Editor_List_View1.Add_Folder(New_Folder())
+            Answer = System.Windows.Forms.DialogResult.OK
+            Window.miFile_Open.PerformClick()
+            Assert.Equal(1, Current_File_Manager.File_Manager.Jobs.Count)
+            Assert.Equal(0, Window.Job_Editor_List_View1.lv.Items.Count)
+        Finally
+            Answerer.Dispose()
+            Close_Main_Window(Window)
+        End Try
     End Sub
 
     <Fact()> _

@@ -56,10 +56,12 @@ Public Class Schedule_Tests
     End Sub
 
     <Fact()> _
-    Public Sub The_Schedule_List_Drops_Only_The_Schedule_Left_Without_Jobs()
+    Public Sub The_Schedule_List_Drops_Only_The_Schedules_Left_Without_Jobs()
         Start_Behind_The_Check()
         New_Schedule(Schedule_Item.CheckEveryEnum.Hour, New_Job("Docs", New_Folder())).Name = "Kept"
         New_Schedule(Schedule_Item.CheckEveryEnum.Hour, New_Job("Music", New_Folder())).Name = "Dropped"
+        New_Schedule(Schedule_Item.CheckEveryEnum.Hour, New_Job("Video", New_Folder())).Name = "Dropped too"
+        Current_File_Manager.File_Manager.Jobs.Remove(1)
         Current_File_Manager.File_Manager.Jobs.Remove(1)
 
         Dim List As New Schedule_Collection_List_View
