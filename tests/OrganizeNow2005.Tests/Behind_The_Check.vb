@@ -46,7 +46,7 @@ Module Behind_The_Check
     ''' <summary>
     ''' Stops the main window's scheduler, which may be waiting on the window's thread.
     ''' </summary>
-    Friend Sub Close_Main_Window(ByVal Window As frmOrganizer)
+    Friend Sub Stop_The_Main_Window_Scheduler(ByVal Window As frmOrganizer)
         Dim Scheduler As SchedulerThread = GetType(frmOrganizer).GetField("ST", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Window)
         Scheduler.Quit()
         Do While Scheduler.Worker.IsAlive

@@ -21,7 +21,7 @@ Public Class Main_Window_Tests
             Assert.False(Window.Visible)
             Assert.False(Window.IsDisposed)
         Finally
-            Close_Main_Window(Window)
+            Stop_The_Main_Window_Scheduler(Window)
         End Try
     End Sub
 

@@ -82,7 +82,7 @@ Public Class Open_File_Tests
             Assert.Equal(0, Window.Job_Editor_List_View1.lv.Items.Count)
         Finally
             Answerer.Dispose()
-            Close_Main_Window(Window)
+            Stop_The_Main_Window_Scheduler(Window)
         End Try
     End Sub
 
