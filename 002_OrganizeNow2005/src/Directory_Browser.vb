@@ -2,7 +2,7 @@ Imports System.IO
 Imports Scripting
 Partial Friend Class Directory_Browser
     Inherits System.Windows.Forms.UserControl
-    Protected OffColor As Color = System.Drawing.Color.FromArgb(CType(CType(100, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(1, Byte), Integer))
+    Protected OffColor As Color = System.Drawing.Color.FromArgb(100, 0, 0, 1)
     Protected TreeViewData As Node_Collection
     Protected SelectedNode As TreeNode
     Friend Event Remove_Folder(ByVal Selected_Node As TreeNode)
