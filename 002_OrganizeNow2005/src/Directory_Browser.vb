@@ -90,7 +90,7 @@ Partial Friend Class Directory_Browser
         End If
         On Error GoTo 0
     End Sub
-    Private Sub tv1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tv.MouseDown
+    Private Sub tv_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tv.MouseDown
         If e.Button = MouseButtons.Right Then
             tv.SelectedNode = tv.GetNodeAt(e.X, e.Y)
         End If
