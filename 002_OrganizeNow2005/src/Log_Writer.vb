@@ -53,8 +53,7 @@ Class Log_Writer
   Friend Sub Compress()
     ' Month and day are padded to two digits, e.g. month 3 gives "03". Compressing twice on the
     ' same day reuses the same file name.
-    Dim zip As String() = New String() {Current_File_Manager.File_Manager.Preferences.Log_File_Zip_Folder.TrimEnd("\"), "\OrganizeNowLog_", Now.Month.ToString.PadLeft(2, "0"), "-", Now.Day.ToString.PadLeft(2, "0"), "-", Now.Year.ToString, ".zip"}
-    Dim zip_File As String = String.Concat(zip)
+    Dim zip_File As String = Current_File_Manager.File_Manager.Preferences.Log_File_Zip_Folder.TrimEnd("\") & "\OrganizeNowLog_" & Now.Month.ToString.PadLeft(2, "0") & "-" & Now.Day.ToString.PadLeft(2, "0") & "-" & Now.Year.ToString & ".zip"
     If Not Directory.Exists(Current_File_Manager.File_Manager.Preferences.Log_File_Zip_Folder) Then
       Directory.CreateDirectory(Current_File_Manager.File_Manager.Preferences.Log_File_Zip_Folder)
     End If
