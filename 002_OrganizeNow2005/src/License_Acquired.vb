@@ -21,7 +21,7 @@ Partial Public Class License_Acquired
         Me.Close()
     End Sub
 
-    Private Sub No_Valid_License_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub License_Acquired_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.ToolTip1.SetToolTip(btnGoWeb, "Go http://www.TalleZa.us/")
         Me.Text = Licensing.Product_Title & ":  Evaluation Expired! Please visit website!"
     End Sub

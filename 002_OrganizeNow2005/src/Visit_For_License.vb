@@ -17,7 +17,7 @@ Public Class Visit_For_License
         proc.Start()
         Me.Close()
     End Sub
-    Private Sub No_Valid_License_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Visit_For_License_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ToolTip1.SetToolTip(btnGoWeb, "Go http://www.TalleZa.example")
         Me.Text = Licensing.Product_Title & ":  Is In Evaluation Mode! " & Licensing.Days_Remaining.ToString() & " Day(s) Remaining."
         If Licensing.Days_Remaining = 1 Then
