@@ -106,13 +106,13 @@ Public Class Job_Editor_List_View
         Me.Refresh_Total()
     End Sub
 
-    Friend Sub Clean_Up_Jobs()
+    Friend Sub Clean_Up_Editors()
         Dim i As Integer = 0
-        Dim Jobs_To_Remove As New Job_Editor_Collection
+        Dim Editors_To_Remove As New Job_Editor_Collection
 
         For Each oJobEditor As Job_Editor In Editors
             If Not IO.Directory.Exists(oJobEditor.Full_Folder_Path) Then
-                Jobs_To_Remove.Add(oJobEditor)
+                Editors_To_Remove.Add(oJobEditor)
             Else
                 ' Only editors whose folder still exists are renumbered, so the Id column runs 0,
                 ' 1, 2... in list order.
@@ -123,13 +123,13 @@ Public Class Job_Editor_List_View
 
         ' Removal is a second pass so Editors is not changed while the first loop is enumerating
         ' it.
-        For Each oJobEditor As Job_Editor In Jobs_To_Remove
+        For Each oJobEditor As Job_Editor In Editors_To_Remove
             Editors.empArray.Remove(oJobEditor)
         Next
     End Sub
 
     Friend Sub Refresh_Total()
-        Clean_Up_Jobs()
+        Clean_Up_Editors()
         Refresh_View()
     End Sub
 
