@@ -28,7 +28,7 @@ Public Class Schedule_Collection_List_View
     ''' then renumbers what remains.
     ''' </summary>
     Friend Sub Clean_Up_Schedules()
-        Dim Schedule_Found As Boolean
+        Dim Job_Found As Boolean
         If Schedules Is Nothing Then
             Exit Sub
         End If
@@ -42,15 +42,15 @@ Public Class Schedule_Collection_List_View
         For Each Schedule As Schedule_Item In Schedules
             I = 0
             For Each SchTask As Job_Item In Schedule.Jobs
-                Schedule_Found = False
+                Job_Found = False
                 For Each Task As Job_Item In Current_File_Manager.File_Manager.Jobs
                     If Task.Name = SchTask.Name Then
-                        Schedule_Found = True
+                        Job_Found = True
                         GoTo Got_One
                     End If
                 Next
 Got_One:
-                If Schedule_Found = False Then
+                If Job_Found = False Then
                     JobsForRemove.Add(SchTask)
                 Else
                     ' Kept jobs are numbered 0, 1, 2... in the order they appear.
