@@ -42,7 +42,7 @@ Public Class Schedule_Item
   End Sub
 End Class
 
-#Region "XML_Job_Collection"
+#Region "Schedule_Collection"
 
 <Serializable()> _
 Public Class Schedule_Collection : Inherits Serializable_Collection_Base
