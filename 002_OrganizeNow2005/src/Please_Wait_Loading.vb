@@ -10,9 +10,9 @@ Public Class Please_Wait_Loading
 
     End Sub
 
-    Dim IClosed As Boolean = True
+    Dim Still_Loading As Boolean = True
     Private Sub Please_Wait_Loading_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        If IClosed Then End
+        If Still_Loading Then End
     End Sub
     Dim Clicker As Integer = 0
     Dim T As New Threading.Thread(AddressOf Wait)
@@ -21,11 +21,11 @@ Public Class Please_Wait_Loading
     End Sub
     Friend Sub Close_Please()
         T.Abort()
-        IClosed = False
+        Still_Loading = False
         Me.Close()
     End Sub
     Friend Sub Wait()
-        Do Until IClosed = False
+        Do Until Still_Loading = False
             Clicker = Clicker + 1
             If Clicker > 7 Then Clicker = 1
             ' The label belongs to the form's thread, so it is changed there.
